@@ -33,7 +33,6 @@ Public Class RAPI
 
     ' A device path, "\" separated, with or without a leading "\", as a path under the device folder.
     Private Function DevicePath(ByVal path As String) As String
-        If root Is Nothing Then Throw New InvalidOperationException("Not connected")
         Return IO.Path.Combine(root, path.TrimStart("\"c).Replace("\"c, IO.Path.DirectorySeparatorChar))
     End Function
 

@@ -16,6 +16,7 @@ Public Class JobTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not program.HasExited Then program.Kill()
+        program.WaitForExit()
         Directory.Delete(device, True)
     End Sub
 
