@@ -33,14 +33,19 @@ Public Class JobTests
         End Using
     End Sub
 
-    ' Waits for the window of that title, focuses it and presses the keys.
-    Private Shared Sub Press(ByVal title As String, ByVal keys As String)
+    ' Waits for the window of that title to show and focuses it.
+    Private Shared Sub Focus(ByVal title As String)
         Xdotool("search --sync --onlyvisible --name """ & title & """ windowfocus --sync")
+    End Sub
+
+    Private Shared Sub Press(ByVal title As String, ByVal keys As String)
+        Focus(title)
         Xdotool("key " & keys)
     End Sub
 
     Private Sub EnterSerial(ByVal serial As String)
-        Xdotool("search --sync --onlyvisible --name ""LectureRecord 2005 Installation"" windowfocus --sync type " & serial)
+        Focus("LectureRecord 2005 Installation")
+        Xdotool("type " & serial)
         Xdotool("key Tab space")
     End Sub
 
@@ -55,7 +60,7 @@ Public Class JobTests
     <Fact>
     Public Sub StartOpensTheWindowAndStays()
         Start(device)
-        Xdotool("search --sync --onlyvisible --name ""LectureRecord 2005 Installation""")
+        Focus("LectureRecord 2005 Installation")
         Assert.False(program.WaitForExit(2000))
     End Sub
 
