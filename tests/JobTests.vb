@@ -85,6 +85,16 @@ Public Class JobTests
         Install()
     End Sub
 
+    ' A file named Lecture on the device leaves no folder to copy into: the failure is told, not "Complete".
+    <Fact>
+    Public Sub FailedCopyIsReportedAndTheWindowStays()
+        File.WriteAllText(Path.Combine(device, "Lecture"), "")
+        Start(device)
+        EnterSerial("LRS-8371-9482MYX")
+        Press("Not Copied", "Return")
+        Assert.False(program.WaitForExit(2000))
+    End Sub
+
     ' The serial in lower case is wrong too: the check is case sensitive.
     <Fact>
     Public Sub WrongSerialIsRefusedAndTheWindowStays()
