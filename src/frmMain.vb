@@ -14,7 +14,7 @@ Public Class frmMain
 
     Dim device As New RAPI
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Presence is checked before Connect, so the tool quits here rather than failing later;
         ' End stops the whole process at once.
         If device.DevicePresent = False Then
