@@ -22,7 +22,7 @@ Partial Class frmMain
     Friend WithEvents cmdContinue As System.Windows.Forms.Button
     Friend WithEvents lblSerial As System.Windows.Forms.Label
     Friend WithEvents lblCaseSenstive As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents cmdQuit As System.Windows.Forms.Button
     Friend WithEvents lblInstallation As System.Windows.Forms.Label
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.lblInstallation = New System.Windows.Forms.Label
@@ -31,7 +31,7 @@ Partial Class frmMain
         Me.lblSerial = New System.Windows.Forms.Label
         Me.cmdContinue = New System.Windows.Forms.Button
         Me.lblCaseSenstive = New System.Windows.Forms.Label
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.cmdQuit = New System.Windows.Forms.Button
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -86,18 +86,18 @@ Partial Class frmMain
         Me.lblCaseSenstive.TabIndex = 4
         Me.lblCaseSenstive.Text = "CASE SENSTIVE"
         '
-        'Button1
+        'cmdQuit
         '
-        Me.Button1.Location = New System.Drawing.Point(8, 112)
-        Me.Button1.Name = "Button1"
-        Me.Button1.TabIndex = 5
-        Me.Button1.Text = "Quit"
+        Me.cmdQuit.Location = New System.Drawing.Point(8, 112)
+        Me.cmdQuit.Name = "cmdQuit"
+        Me.cmdQuit.TabIndex = 5
+        Me.cmdQuit.Text = "Quit"
         '
         'frmMain
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(330, 144)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.cmdQuit)
         Me.Controls.Add(Me.lblCaseSenstive)
         Me.Controls.Add(Me.cmdContinue)
         Me.Controls.Add(Me.GroupBox1)
